@@ -39,16 +39,14 @@ Eroor1:
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         On Error GoTo Eroor1
 
-        With M_msgb
-            .Exact_mbs = Not (F_main.CB_MClickless.Checked) '起動時のサイレントをNOTで反転
-            .Etitle_n = ""
-            .Eb_num = 1
-            .Eb_n1 = ""
-            .Eb_n2 = ""
-            .Eb_n3 = ""
-            .Emsg_t = "メモ帳で開きますので、編集して保存して下さい。" & vbCrLf & vbCrLf & "データ更新には再起動が必要です。"
-            .Exact_msgbox()
-        End With
+        M_msgb.Exact_mbs = Not (F_main.CB_MClickless.Checked) '起動時のサイレントをNOTで反転
+        M_msgb.Etitle_n = ""
+        M_msgb.Eb_num = 1
+        M_msgb.Eb_n1 = ""
+        M_msgb.Eb_n2 = ""
+        M_msgb.Eb_n3 = ""
+        M_msgb.Emsg_t = "メモ帳で開きますので、編集して保存して下さい。" & vbCrLf & vbCrLf & "データ更新には再起動が必要です。"
+        M_msgb.Exact_msgbox()
         ' This form does not reread ext.csv, hence the restart notice.
         Process.Start("Notepad", Application.StartupPath & "\ext.csv")
         Exit Sub

@@ -88,7 +88,7 @@ Public Class F_msgb
         num_bai = CInt(Int(CDbl(box_siz) / CDbl(leng_lim)))
         '======================================================全部の文字が指定幅より小さいか
         L_msg.MaximumSize = New Size(box_siz, heig_lim)
-        TB_size = VBStrings1.LenB(Emsg_t)
+        TB_size = VBStrings.LenB(Emsg_t)
         ' Below 66, the width is 9 per unit, e.g. 20 gives 180. Longer text uses the widest comma
         ' segment at 6.3 per unit, e.g. 50 gives 315, which MaximumSize holds to 300.
         If TB_size < num_bai * 2 Then
@@ -118,7 +118,7 @@ Public Class F_msgb
         '=========================================================表示するメッセージをLに入れる========
         For row = 0 To UBound(sp_msg) - 1
             rst_char = rst_char & sp_msg(row) & vbCrLf
-            If VBStrings1.LenB(sp_msg(row)) > num_bai Then
+            If VBStrings.LenB(sp_msg(row)) > num_bai Then
             End If
         Next
         rst_char = rst_char + sp_msg(UBound(sp_msg))
@@ -183,7 +183,7 @@ L0:
         Dim mojisi_n As Integer, row As Integer, buffa As Object = 0
     
         For row = 0 To UBound(stArrayData, 1)
-            mojisi_n = VBStrings1.LenB(stArrayData(row))
+            mojisi_n = VBStrings.LenB(stArrayData(row))
             If mojisi_n > buffa Then
                 buffa = mojisi_n
             End If
@@ -201,7 +201,7 @@ L0:
         If UBound(stArrayData, 1) = 0 Then
         Else
             For row = 0 To UBound(stArrayData, 1)
-                mojisi_n = CInt(Int(VBStrings1.LenB(stArrayData(row)) / orikaesi_n))
+                mojisi_n = CInt(Int(VBStrings.LenB(stArrayData(row)) / orikaesi_n))
                 buffa = buffa + mojisi_n
             Next
         End If

@@ -73,6 +73,7 @@ Module M_main
 
         Else
             formless_f = False
+            main_memo()
         End If
 
         ' This runs after the arguments are parsed, so a formless run also ends here when started

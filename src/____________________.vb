@@ -16,7 +16,7 @@ Module M_引数指定モジュールで起動してフォーム表示
 
         If commandLines.Length > 1 AndAlso commandLines(1) = "6297" Then
 
-            Using frm_main As New F_test
+            Using frm_main As New F_msgb_test_data
                 Application.Run(frm_main)
 
             End Using
