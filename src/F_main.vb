@@ -1213,6 +1213,7 @@ b_L0:
             Dim f_pw As New F_password
             f_pw.ShowDialog()
             If sSecretKey = "********" Then
+                sSecretKey = ""
                 Exit Sub
             End If
         End If

@@ -53,6 +53,8 @@ Public Class F_msgb
     Private Sub F_msgbox_or_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any error ends layout where it stands, and the form still opens.
         On Error GoTo L0
+        ' Mono closes the box before the pressed button's Click sets cl_stop, so it is reset here too.
+        cl_stop = False
         Dim sp_msg() As String, num_bai As Integer, row As Integer, rst_char As String
         Dim len_num As Integer
         Dim leng_lim As Integer = 9, win_siz As Size, TB_size As Integer, box_siz As Integer = 300, heig_lim As Integer = 10000

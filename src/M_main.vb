@@ -79,7 +79,7 @@ Module M_main
         ' This runs after the arguments are parsed, so a formless run also ends here when started
         ' from the desktop.
         start_pch()
-        Using objForm As New F_main
+        Using objForm As F_main = F_main
             System.Windows.Forms.Application.Run(objForm)
         End Using
 

@@ -277,7 +277,7 @@ no_kak_:
         On Error GoTo itimadeno_
         kaku = ""
         If ini_file.geti("RB_kak_o") = "True" Then
-            kaku = moto_kaku
+            kaku = moto_kaku.TrimStart("."c)
             Return kaku
         End If
         If ini_file.geti("RB_kak_j") = "True" Then
