@@ -9,6 +9,7 @@ Module Tests
     Private passed As Integer
     Private failed As Integer
     Private ReadOnly exe As String = Path.Combine(Application.StartupPath, "EasyCode.exe")
+    Private Const memo_text As String = "秘密のメモ" & vbLf & "line 2" & vbLf
 
     <STAThread()>
     Sub Main()
@@ -145,8 +146,12 @@ Module Tests
         Return Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
     End Function
 
+    Private Function start_exe(ByVal args As String) As Process
+        Return start("mono", """" & exe & """ " & args)
+    End Function
+
     Private Function run_exe(ByVal args As String) As Integer
-        Dim p = start("mono", """" & exe & """ " & args)
+        Dim p = start_exe(args)
         ' The window loop runs on while waiting: the program asks this process for the clipboard.
         Dim until = Now.AddSeconds(60)
         Do Until p.HasExited Or Now > until
@@ -158,7 +163,7 @@ Module Tests
     End Function
 
     Private Function sensible_file(ByVal dir As String) As String
-        Return put_file(dir, "a.txt", "秘密のメモ" & vbLf & "line 2" & vbLf)
+        Return put_file(dir, "a.txt", memo_text)
     End Function
 
     ' ---- jobs ----
@@ -205,7 +210,7 @@ Module Tests
                       answer_password("pass1")
                       drop(f, "B_drag_ango_DragDrop", Path.Combine(dir, "a_an.jjjjj"), Path.Combine(dir, "b_an.jjjjj"))
                   End Sub)
-        Check(read_sjis(Path.Combine(dir, "a_fu.txt")) = "秘密のメモ" & vbLf & "line 2" & vbLf, "a_fu.txt holds the text")
+        Check(read_sjis(Path.Combine(dir, "a_fu.txt")) = memo_text, "a_fu.txt holds the text")
         Check(read_sjis(Path.Combine(dir, "b_fu.log")) = "second" & vbLf, "b_fu.log holds the text")
     End Sub
 
@@ -279,14 +284,14 @@ Module Tests
         Check(run_exe("enc pw1 a b c """ & a & """") = 0, "enc ends")
         File.Delete(a)
         Check(run_exe("dec pw1 a b c """ & Path.Combine(dir, "a_an.jjjjj") & """") = 0, "dec ends")
-        Check(read_sjis(Path.Combine(dir, "a_fu.txt")) = "秘密のメモ" & vbLf & "line 2" & vbLf, "a_fu.txt holds the text")
+        Check(read_sjis(Path.Combine(dir, "a_fu.txt")) = memo_text, "a_fu.txt holds the text")
     End Sub
 
     Sub an_name_stops()
         new_ini("CB_MClickless", "True")
         Dim dir = work_dir("an")
         Dim a = put_file(dir, "x_an.txt", "x")
-        Dim p = start("mono", """" & exe & """ enc pw a b c """ & a & """")
+        Dim p = start_exe("enc pw a b c """ & a & """")
         Dim key = start("timeout", "30 xdotool search --sync --name ""^Exact Msgbox$"" key Return")
         key.WaitForExit()
         Check(p.WaitForExit(30000), "the program ends after the box")
@@ -394,7 +399,7 @@ Module Tests
 
     Sub test_form_start()
         new_ini()
-        Dim p = start("mono", """" & exe & """ 6297")
+        Dim p = start_exe("6297")
         Dim found = start("timeout", "30 xdotool search --sync --name ""^F_test$""")
         found.WaitForExit()
         p.Kill()
