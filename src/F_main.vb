@@ -168,7 +168,7 @@ b_L0:
             M_msgb.Eb_n1 = ""
             M_msgb.Eb_n2 = ""
             M_msgb.Eb_n3 = ""
-            ' code_ex_p builds its file name from Application.StartupPath, so with RB_enc_mot the
+            ' code_ex_p takes Application.StartupPath as the original folder, so with RB_enc_mot the
             ' file goes there.
             M_msgb.Emsg_t = "ファイルの作成場所は【規定パス】に固定されます。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Application.StartupPath
             M_msgb.Exact_msgbox()
@@ -188,6 +188,10 @@ b_L0:
         End If
 
         code_ex_p(True, "")
+        ' code_ex_p clears the key when it fails, after showing its error.
+        If sSecretKey = "" Then
+            Exit Sub
+        End If
 
         ' Clearing the key makes the next encryption or decryption ask for the password again.
         sSecretKey = ""
@@ -272,6 +276,10 @@ b_L0:
         ''コード実行
         ''-------------------------------------------------------------
         code_ex_p(False, sclip_html)
+        ' code_ex_p clears the key when it fails, after showing its error.
+        If sSecretKey = "" Then
+            Exit Sub
+        End If
 
         sSecretKey = ""     '変数のクリア
 
@@ -483,16 +491,18 @@ b_L0:
 
         Dim an_fname As String
 
-        ' Example: the file is StartupPath & "\Easy_Code_an." followed by what M_sub.kak_sel
-        ' returns for "txt".
-        an_fname = Application.StartupPath & "\" & "Easy_Code" & "_an." & M_sub.kak_sel("txt")
+        ' The text has no folder of its own, so with RB_enc_mot the startup path is the original
+        ' folder. Example: an_path "D:\out" gives "D:\out\Easy_Code_an." followed by what
+        ' M_sub.kak_sel returns for "txt".
+        enc_moto_path = Application.StartupPath
+        an_fname = an_path() & "\" & "Easy_Code" & "_an." & M_sub.kak_sel("txt")
 
         'パス、クリップボード暗号化
         暗号化.EncryptFile_b(an_fname, sSecretKey, code_t)
 
         Exit Sub
 
-' The error is handled here, so the caller carries on after this returns.
+' The error is handled here. The cleared key tells the caller that nothing was encrypted.
 b_L0:
         On Error Resume Next
 
@@ -848,7 +858,7 @@ b_L0:
 
         es_dd = TB_fp.Text  ''収集されているパス
 
-        If RB_enc_ori.Checked = False Then
+        If RB_dec_ori.Checked = False Then
             ini_file.puti("TB_fp", TB_fp.Text)
         End If
 

@@ -35,6 +35,9 @@ Module M_filetype
         Exit Sub
 err_:
         On Error Resume Next
+        If sr IsNot Nothing Then
+            sr.Close()
+        End If
     End Sub
 
 End Module

@@ -27,6 +27,7 @@ Module M_msgb
             Dim obj_MSGB As New F_msgb
             Dim result
             result = obj_MSGB.ShowDialog()
+            obj_MSGB.Dispose()
             If result = System.Windows.Forms.DialogResult.OK Then
                 Exact_msg = 1
             ElseIf result = System.Windows.Forms.DialogResult.No Then

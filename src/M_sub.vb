@@ -246,7 +246,7 @@ no_kak_:
 
         For Each sarn In strFileName
 
-            If sarn.IndexOf("_an") = -1 Then
+            If System.IO.Path.GetFileName(sarn).IndexOf("_an") = -1 Then
                 an_ok = True
             Else
 

@@ -19,7 +19,7 @@ Module 暗号化
         '暗号化
         '"sInputFilename"のファイルを"sOutputFilename"というファイル名で暗号化して
         '保存する
-        EncryptFile("c:\Tmp\test.txt", "c:\tmp\Encrypted.txt", sSecretKey)
+        EncryptFile_a("c:\Tmp\test.txt", "c:\tmp\Encrypted.txt", sSecretKey)
 
         '復号化
         DecryptFile("c:\tmp\Encrypted.txt", "c:\tmp\Decrypted.txt", sSecretKey, True, chack_f, path, errcode, 0)
@@ -206,6 +206,10 @@ err_:
         Exit Sub
 ooick:
         On Error Resume Next
+        p_match = False
+        If ot_fs IsNot Nothing Then
+            ot_fs.Close()
+        End If
         EC_da = ""
         EC_da_out = ""
         ''''''''''''''''''''''''''''''''''2006/8/16追加↑

@@ -16,9 +16,9 @@ Module Tests
         Run("the main window restores what was set in it; とじる saves the folder boxes", AddressOf options_restored)
         Run("a new INI gives rireki_get's defaults", AddressOf new_ini_defaults)
         Run("dropped files encrypt under one password and decrypt back", AddressOf drop_round_trip)
-        Run("a wrong password writes nothing", AddressOf wrong_password)
+        Run("a wrong password writes nothing; a plain file after a good one is an error", AddressOf wrong_password)
         Run("a cancelled decryption leaves no password for the next encryption", AddressOf cancel_then_encrypt)
-        Run("clipboard text encrypts and decrypts back to the clipboard", AddressOf clipboard_round_trip)
+        Run("clipboard text encrypts into the chosen folder and decrypts back to the clipboard", AddressOf clipboard_round_trip)
         Run("元と同じファイル名 writes the original name", AddressOf same_name)
         Run("enc then dec on the command line", AddressOf command_line)
         Run("a name holding _an stops the command-line encryption", AddressOf an_name_stops)
@@ -223,8 +223,10 @@ Module Tests
                       drop(f, "B_drag_moto_DragDrop", a)
                       answer_password("wrong")
                       drop(f, "B_drag_ango_DragDrop", Path.Combine(dir, "a_an.jjjjj"))
+                      Check(Not File.Exists(Path.Combine(dir, "a_fu.txt")), "nothing written")
+                      sSecretKey = "right"
+                      Check(Not f.decode_ex({Path.Combine(dir, "a_an.jjjjj"), a}), "the plain file fails the decryption")
                   End Sub)
-        Check(Not File.Exists(Path.Combine(dir, "a_fu.txt")), "nothing written")
     End Sub
 
     Sub cancel_then_encrypt()
@@ -259,6 +261,13 @@ Module Tests
                       drop(f, "B_drag_ango_DragDrop", an)
                       Check(Clipboard.GetText() = "クリップ" & vbLf & "text" & vbLf, "clipboard holds the text again")
                   End Sub)
+        Dim dir = work_dir("clip")
+        new_ini("CB_msg_non", "True", "RB_enc_od", "True", "TB_ap", dir)
+        with_main(Sub(f)
+                      answer_password("clip")
+                      f.B_cc.PerformClick()
+                  End Sub)
+        Check(File.Exists(Path.Combine(dir, "Easy_Code_an.jjjjj")), "written in 指定パス")
     End Sub
 
     Sub same_name()
