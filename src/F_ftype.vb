@@ -10,7 +10,7 @@ Public Class F_ftype
     ''' Stops at the first empty type, so at most 256 rows show; an error keeps the rows already
     ''' added.
     ''' </summary>
-    Private Sub F_lv_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub F_ftype_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         On Error GoTo Eroor1
         Dim i As Integer, ftypes As String, Mtypes As String
 

@@ -1021,7 +1021,7 @@ b_L0:
 
     End Sub
 
-    Private Sub CB_fukugo_fileout_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_fukugo_fileout.CheckedChanged
+    Private Sub CB_fukugo_fileout_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_fukugo_fileout.CheckedChanged
 
         On Error Resume Next
 
@@ -1055,9 +1055,9 @@ b_L0:
     End Sub
 
     ''' <summary>
-    ''' Handles B_pas. F_password opens non-modal here, so nothing waits for the key.
+    ''' F_password opens non-modal here, so nothing waits for the key.
     ''' </summary>
-    Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_pas.Click
+    Private Sub B_pas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_pas.Click
 
         On Error Resume Next
         pw_in_mode = True
@@ -1187,10 +1187,7 @@ b_L0:
 
     End Sub
 
-    ''' <summary>
-    ''' Handles B_c.
-    ''' </summary>
-    Public Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_c.Click
+    Public Sub B_c_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_c.Click
 
         On Error GoTo b_L0
 

@@ -50,7 +50,7 @@ Public Class F_msgb
         cl_stop = False
     End Sub
 
-    Private Sub F_msgbox_or_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_msgb_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any error ends layout where it stands, and the form still opens.
         On Error GoTo L0
         ' Mono closes the box before the pressed button's Click sets cl_stop, so it is reset here too.
