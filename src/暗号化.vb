@@ -9,7 +9,7 @@ Module 暗号化
      '暗号化した後、復号してみる
     Public Sub ANGO_TEST()
 
-        On Error GoTo ssss
+        On Error GoTo err_
 
         Dim path As String = ""
         Dim errcode As String = ""
@@ -25,7 +25,7 @@ Module 暗号化
         DecryptFile("c:\tmp\Encrypted.txt", "c:\tmp\Decrypted.txt", sSecretKey, True, chack_f, path, errcode, 0)
 
         Exit Sub
-ssss:
+err_:
         On Error Resume Next
     End Sub
 
@@ -60,7 +60,7 @@ ssss:
 
         fileCS = New CryptoStream(ot_fs, des.CreateEncryptor(), CryptoStreamMode.Write)
 
-        btEncrypted = System.Text.Encoding.GetEncoding(65001).GetBytes(ima_ec_da)
+        btEncrypted = System.Text.Encoding.UTF8.GetBytes(ima_ec_da)
 
         fileCS.Write(btEncrypted, 0, btEncrypted.Length)
 
@@ -88,7 +88,7 @@ err_:
         fileCS = New CryptoStream(ot_fs, des.CreateEncryptor(), CryptoStreamMode.Write)
 
         strx = sKey & ",Easy_Code_an,.txt" & Environment.NewLine & strx
-        btEncrypted = System.Text.Encoding.GetEncoding(65001).GetBytes(strx)
+        btEncrypted = System.Text.Encoding.UTF8.GetBytes(strx)
 
         fileCS.Write(btEncrypted, 0, btEncrypted.Length)
 
@@ -112,9 +112,9 @@ err_:
                     ByVal moto_kaku As String, _
                     ByVal kaisu As Integer)
 
-        On Error GoTo ooick
+        On Error GoTo err_
 
-        Dim aes As New System.Security.Cryptography.DESCryptoServiceProvider()
+        Dim des As New System.Security.Cryptography.DESCryptoServiceProvider()
         Dim fileCS As System.Security.Cryptography.CryptoStream
 
         ''''''''''''''''''''''''''''''''''2006/8/16追加↓
@@ -126,15 +126,15 @@ err_:
 
         '設定
 
-        aes.Key = System.Text.Encoding.ASCII.GetBytes(sKey_or)
-        aes.IV = System.Text.Encoding.ASCII.GetBytes(sKey_or)
+        des.Key = System.Text.Encoding.ASCII.GetBytes(sKey_or)
+        des.IV = System.Text.Encoding.ASCII.GetBytes(sKey_or)
 
-        Dim ot_fs As System.IO.FileStream = _
+        Dim in_fs As System.IO.FileStream = _
          New System.IO.FileStream(sInputFilename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        Dim decript As ICryptoTransform = aes.CreateDecryptor()
+        Dim decryptor As ICryptoTransform = des.CreateDecryptor()
         '複合化を行うオブジェクトの作成
-        fileCS = New CryptoStream(ot_fs, decript, CryptoStreamMode.Read)
+        fileCS = New CryptoStream(in_fs, decryptor, CryptoStreamMode.Read)
 
 
         Dim sr As StreamReader = New StreamReader(fileCS)
@@ -146,19 +146,18 @@ err_:
         '1行ごとの処理
 
         Dim vals As StringReader = New StringReader(EC_da)
-        Dim mono As Boolean
+        Dim head_read As Boolean
         Dim str_s() As String
         Dim str_1 As String
         Dim out_patu As String
-        Dim out_patu_a As String
 
         '1行ずつる
         While vals.Peek() > -1
-            If mono = True Then '2行目が登録された
+            If head_read = True Then '2行目が登録された
                 EC_da_out = EC_da_out & vals.ReadLine & Environment.NewLine
             Else
                 '初回
-                mono = True
+                head_read = True
 
                 '引数区切りで登録
                 str_1 = vals.ReadLine()
@@ -188,10 +187,8 @@ err_:
                 out_patu = Path.GetDirectoryName(sOutputFilename) & "\" & moto_fname & "_fu" & moto_kaku
             End If
 
-            out_patu_a = out_patu
-
-            sw = New StreamWriter(out_patu_a, false, Encoding.GetEncoding("shift_jis"))
-            dec_fpath(kaisu) = out_patu_a
+            sw = New StreamWriter(out_patu, false, Encoding.GetEncoding("shift_jis"))
+            dec_fpath(kaisu) = out_patu
 
             '書き込み
             sw.Write(EC_da_out)
@@ -201,14 +198,14 @@ err_:
             sw.Close()
         End If
 
-        ot_fs.Close()
+        in_fs.Close()
 
         Exit Sub
-ooick:
+err_:
         On Error Resume Next
         p_match = False
-        If ot_fs IsNot Nothing Then
-            ot_fs.Close()
+        If in_fs IsNot Nothing Then
+            in_fs.Close()
         End If
         EC_da = ""
         EC_da_out = ""
@@ -218,14 +215,14 @@ ooick:
 
     Sub EncryptFile(ByVal sInputFilename As String, ByVal sOutputFilename As String, ByVal sKey As String)
 
-        On Error GoTo rok
+        On Error GoTo err_
 
         Dim fileCS As CryptoStream
         Dim encryptor As ICryptoTransform
         Dim btFile() As Byte
 
-        Dim Ltyp As System.IO.FileStream = New System.IO.FileStream(sInputFilename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        Dim ekr As System.IO.FileStream = New System.IO.FileStream(sOutputFilename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+        Dim in_fs As System.IO.FileStream = New System.IO.FileStream(sInputFilename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        Dim ot_fs As System.IO.FileStream = New System.IO.FileStream(sOutputFilename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
         Dim des As New System.Security.Cryptography.DESCryptoServiceProvider()
 
 
@@ -235,26 +232,26 @@ ooick:
         encryptor = des.CreateEncryptor()
 
 
-        fileCS = New CryptoStream(ekr, encryptor, CryptoStreamMode.Write)
+        fileCS = New CryptoStream(ot_fs, encryptor, CryptoStreamMode.Write)
 
-        ReDim btFile(CInt(Ltyp.Length - 1))
-        Ltyp.Read(btFile, 0, btFile.Length)
+        ReDim btFile(CInt(in_fs.Length - 1))
+        in_fs.Read(btFile, 0, btFile.Length)
 
         fileCS.Write(btFile, 0, btFile.Length)
 
         fileCS.Close()
-        ekr.Close()
+        ot_fs.Close()
 
-        Ltyp.Close()
+        in_fs.Close()
 
 
         Exit Sub
 
-rok:
+err_:
         On Error Resume Next
         fileCS.Close()
-        ekr.Close()
-        Ltyp.Close()
+        ot_fs.Close()
+        in_fs.Close()
 
     End Sub
 
