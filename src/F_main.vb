@@ -170,7 +170,7 @@ b_L0:
             M_msgb.Eb_n3 = ""
             ' code_ex_p takes Application.StartupPath as the original folder, so with RB_enc_mot the
             ' file goes there.
-            M_msgb.Emsg_t = "ファイルの作成場所は【規定パス】に固定されます。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Application.StartupPath
+            M_msgb.Emsg_t = "ファイルの作成場所は【規定パス】に固定されます。" & vbCrLf & vbCrLf & Application.StartupPath
             M_msgb.Exact_msgbox()
         End If
 
@@ -221,11 +221,11 @@ b_L0:
         ' offer to open the folder.
         If RB_enc_dt.Checked Or RB_enc_mot.Checked Then
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "暗号化しました。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "【" & an_path() & "】"
+            M_msgb.Emsg_t = "暗号化しました。" & vbCrLf & vbCrLf & "【" & an_path() & "】"
             M_msgb.Exact_msgbox()
         Else
             M_msgb.Eb_num = 2
-            M_msgb.Emsg_t = "暗号化しました。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "【" & an_path() & "】" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "フォルダを開きますか？"
+            M_msgb.Emsg_t = "暗号化しました。" & vbCrLf & vbCrLf & "【" & an_path() & "】" & vbCrLf & vbCrLf & "フォルダを開きますか？"
             M_msgb.Exact_msgbox()
             If M_msgb.Exact_msg = vbOK Then
                 System.Diagnostics.Process.Start(an_path())
@@ -254,7 +254,7 @@ b_L0:
         If a_ready = False Then
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "暗号のパス、ファイル設定が異常です。" & Chr(13) & Chr(10) & "設定してSETボタンをクリックして下さい。"
+            M_msgb.Emsg_t = "暗号のパス、ファイル設定が異常です。" & vbCrLf & "設定してSETボタンをクリックして下さい。"
             M_msgb.Exact_msgbox()
             Exit Sub
         End If
@@ -911,7 +911,7 @@ b_L0:
         Else
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "フォルダをドラッグして下さい。" & Chr(13) & Chr(10) & "ファイル名側にファイルをドラッグすると、パス名、ファイル名が一度に設定可能です。"
+            M_msgb.Emsg_t = "フォルダをドラッグして下さい。" & vbCrLf & "ファイル名側にファイルをドラッグすると、パス名、ファイル名が一度に設定可能です。"
             M_msgb.Exact_msgbox()
             Exit Sub
         End If
@@ -954,7 +954,7 @@ b_L0:
         Else
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "フォルダをドラッグして下さい。" & Chr(13) & Chr(10) & "ファイル名側にファイルをドラッグすると、パス名、ファイル名が一度に設定可能です。"
+            M_msgb.Emsg_t = "フォルダをドラッグして下さい。" & vbCrLf & "ファイル名側にファイルをドラッグすると、パス名、ファイル名が一度に設定可能です。"
             M_msgb.Exact_msgbox()
             Exit Sub
         End If
@@ -1269,11 +1269,11 @@ b_L0:
         M_msgb.Exact_mbs = Not CB_MClickless.Checked
         If RB_dec_dt.Checked Or RB_dec_mot.Checked Then
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "復号しました。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "【" & fu_path() & "】"
+            M_msgb.Emsg_t = "復号しました。" & vbCrLf & vbCrLf & "【" & fu_path() & "】"
             M_msgb.Exact_msgbox()
         Else
             M_msgb.Eb_num = 2
-            M_msgb.Emsg_t = "復号しました。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "【" & fu_path() & "】" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "フォルダを開きますか？"
+            M_msgb.Emsg_t = "復号しました。" & vbCrLf & vbCrLf & "【" & fu_path() & "】" & vbCrLf & vbCrLf & "フォルダを開きますか？"
             M_msgb.Exact_msgbox()
             If M_msgb.Exact_msg = vbOK Then
                 System.Diagnostics.Process.Start(fu_path())
@@ -1632,7 +1632,7 @@ b_L0:
         If CB_fukugo_fileout.Checked = False And RB_fukugo_kan.Checked = True Then
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "ファイル出力が選択されていないので、" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "関連付け起動は選択出来ません。"
+            M_msgb.Emsg_t = "ファイル出力が選択されていないので、" & vbCrLf & vbCrLf & "関連付け起動は選択出来ません。"
             M_msgb.Exact_msgbox()
             RB_fukugo_non.Checked = True
         End If
@@ -1686,7 +1686,7 @@ b_L0:
         If CB_dc.Checked = False And CB_fukugo_fileout.Checked = False And RB_fukugo_non.Checked Then
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
-            M_msgb.Emsg_t = "ファイル出力せず、表示もしない設定になります。" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "クリップボードに入れる事とします。"
+            M_msgb.Emsg_t = "ファイル出力せず、表示もしない設定になります。" & vbCrLf & vbCrLf & "クリップボードに入れる事とします。"
             M_msgb.Exact_msgbox()
             CB_dc.Checked = True
         End If
@@ -1712,10 +1712,10 @@ b_L0:
                 Dim res As Microsoft.VisualBasic.MsgBoxResult '★ 結果
                 Dim message As String
                 message = "★この機能は、コマンドより本プログラムを使用する場合に用意しています。★" _
-                            & Chr(13) & Chr(10) _
-                            & Chr(13) & Chr(10) _
+                            & vbCrLf _
+                            & vbCrLf _
                             & "従って、メッセージが一切表示されなくなる事を認識してご利用下さい。" _
-                            & Chr(13) & Chr(10) _
+                            & vbCrLf _
                             & "メッセージを表示しない設定にして良いですか？"
                 'デフォルトは「いいえ」にする
                 res = MsgBox(message, _

@@ -48,10 +48,10 @@ Module M_main
             If cmds(1) = "enc" Then
                 formless_fe = True
                 ' Only the first file's folder is kept as the source path.
-                enc_moto_path = System.IO.Path.GetDirectoryName(cmds(6))
+                enc_moto_path = System.IO.Path.GetDirectoryName(cmds(fm_st_n))
             ElseIf cmds(1) = "dec" Then
                 formless_fe = False
-                dec_moto_path = System.IO.Path.GetDirectoryName(cmds(6))
+                dec_moto_path = System.IO.Path.GetDirectoryName(cmds(fm_st_n))
             Else
                 End
             End If

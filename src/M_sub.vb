@@ -281,7 +281,7 @@ no_kak_:
             Return kaku
         End If
         If ini_file.geti("RB_kak_j") = "True" Then
-            kaku = "jjjjj"
+            kaku = ango_kaku
         ElseIf ini_file.geti("RB_kak_s") = "True" Then
             If ini_file.geti("TB_kak") <> "" Then
 
@@ -297,7 +297,7 @@ no_kak_:
                     M_msgb.Exact_msgbox()
                 End If
                 ini_file.puti("RB_kak_j", "True")
-                kaku = "jjjjj"
+                kaku = ango_kaku
             End If
         End If
 
