@@ -826,10 +826,6 @@ b_L0:
             TB_ap.Text = VBStrings.Mid(TB_ap.Text, 1, Len(TB_ap.Text) - 1)
         End If
 
-        Dim es_dd As String
-
-        es_dd = TB_ap.Text  ''収集されているパス
-
 
         ' The INI keeps the folder only when RB_enc_ori is off.
         If RB_enc_ori.Checked = False Then
@@ -853,10 +849,6 @@ b_L0:
         If VBStrings.Right(TB_fp.Text, 1) = "\" Then
             TB_fp.Text = VBStrings.Mid(TB_fp.Text, 1, Len(TB_fp.Text) - 1)
         End If
-
-        Dim es_dd As String
-
-        es_dd = TB_fp.Text  ''収集されているパス
 
         If RB_dec_ori.Checked = False Then
             ini_file.puti("TB_fp", TB_fp.Text)
@@ -890,7 +882,7 @@ b_L0:
             End Try
         Finally
             If Not (strm Is Nothing) Then
-                CType(strm, System.IDisposable).Dispose()
+                strm.Dispose()
             End If
         End Try
 
@@ -906,8 +898,8 @@ b_L0:
         Dim dropFileName As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
 
         ' Only the first dropped item is used.
-        If System.IO.Directory.Exists(dropFileName(0).ToString) Then
-            Me.TB_ap.Text = dropFileName(0).ToString
+        If System.IO.Directory.Exists(dropFileName(0)) Then
+            Me.TB_ap.Text = dropFileName(0)
         Else
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
@@ -949,8 +941,8 @@ b_L0:
 
         Dim dropFileName As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
 
-        If System.IO.Directory.Exists(dropFileName(0).ToString) Then
-            Me.TB_fp.Text = dropFileName(0).ToString
+        If System.IO.Directory.Exists(dropFileName(0)) Then
+            Me.TB_fp.Text = dropFileName(0)
         Else
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1

@@ -65,7 +65,7 @@ Public Class F_msgb
 
         ' Each comma becomes a line break, so a comma cannot be shown as text. Split always yields
         ' at least one segment.
-        sp_msg = Emsg_t.Split(CType(",", Char)) '表示文字を最後に","を入れてから","で別れてるか検出する
+        sp_msg = Emsg_t.Split(","c) '表示文字を最後に","を入れてから","で別れてるか検出する
         rst_char = Nothing
         TopMost = True
         SetAll_Click(Me)
@@ -87,7 +87,7 @@ Public Class F_msgb
         h1_size = monitor.Height
 
         ' Characters per line for a 300 px box at 9 px each: Int(300 / 9) = 33.
-        num_bai = CInt(Int(CDbl(box_siz) / CDbl(leng_lim)))
+        num_bai = CInt(Int(box_siz / leng_lim))
         '======================================================全部の文字が指定幅より小さいか
         L_msg.MaximumSize = New Size(box_siz, heig_lim)
         TB_size = VBStrings.LenB(Emsg_t)
@@ -251,9 +251,8 @@ L0:
             ln = sr.ReadLine()
             ent_n = ent_n + 1
         Loop
-        Dim number As Object = ent_n
         sr.Close()
-        Return number
+        Return ent_n
     End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -13,12 +13,10 @@ Module M_filetype
         End If
 
         Dim sr As New System.IO.StreamReader(fpath, System.Text.Encoding.Default)
-        Dim temp_l As String
         Dim f_nn As String 'ファイル名
         Dim f_ex As String 'ファイル拡張子名
         Dim q_r As String
         Dim i As Integer
-        temp_l = String.Empty
         While sr.Peek() >= 0 'ファイルが読み込めるか
             Dim tmp_r(1) As String
             q_r = sr.ReadLine() '１行読み込み
