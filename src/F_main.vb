@@ -1285,13 +1285,13 @@ b_L0:
         On Error GoTo b_L0
 
         Dim defile As String = ""            'デコード時外部文字列
-        Dim gfname As String
-        Dim bfname As String
-        Dim dbf As Boolean
+        Dim moto_fname As String
+        Dim moto_kaku As String
+        Dim p_match As Boolean
         Dim fukugo_c As String
 
-        gfname = Nothing
-        bfname = Nothing
+        moto_fname = Nothing
+        moto_kaku = Nothing
 
         ' With several files the write flag is always True, matching the prompt in
         ' B_drag_ango_DragDrop. A single file follows CB_fukugo_fileout.
@@ -1301,24 +1301,24 @@ b_L0:
                 ' Example: fu_path "D:\dec" and "C:\in\memo.txt" give "D:\dec\memo_fu.txt".
                 defile = fu_path() & "\" & System.IO.Path.GetFileNameWithoutExtension(d_fname(ii)) & "_fu" & System.IO.Path.GetExtension(d_fname(ii))
                 If db_mode Then
-                    debug_p(d_fname(ii), defile, sSecretKey, CB_fukugo_fileout.Checked, dbf)
+                    debug_p(d_fname(ii), defile, sSecretKey, CB_fukugo_fileout.Checked, p_match)
                 End If
-                暗号化.DecryptFile(d_fname(ii), defile, sSecretKey, True, dbf, gfname, bfname, ii)
+                暗号化.DecryptFile(d_fname(ii), defile, sSecretKey, True, p_match, moto_fname, moto_kaku, ii)
             Next
         Else
             defile = fu_path() & "\" & System.IO.Path.GetFileNameWithoutExtension(d_fname(0)) & "_fu" & System.IO.Path.GetExtension(d_fname(0))
             ' debug_p checks db_mode itself, so calling it without the test is harmless.
-            debug_p(d_fname(0), defile, sSecretKey, CB_fukugo_fileout.Checked, dbf)
-            暗号化.DecryptFile(d_fname(0), defile, sSecretKey, CB_fukugo_fileout.Checked, dbf, gfname, bfname, 0)
+            debug_p(d_fname(0), defile, sSecretKey, CB_fukugo_fileout.Checked, p_match)
+            暗号化.DecryptFile(d_fname(0), defile, sSecretKey, CB_fukugo_fileout.Checked, p_match, moto_fname, moto_kaku, 0)
         End If
 
         ' The key is cleared after the decrypt calls whether they worked or not. The error path
         ' below clears it too.
         sSecretKey = ""
 
-        ' dbf starts False. If it is still False here, the error message is shown and no display
-        ' step runs.
-        If dbf = False Then
+        ' p_match starts False. If it is still False here, the error message is shown and no
+        ' display step runs.
+        If p_match = False Then
             M_msgb.Exact_mbs = Not CB_MClickless.Checked
             M_msgb.Eb_num = 1
             M_msgb.Emsg_t = "復号エラー"

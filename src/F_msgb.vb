@@ -58,9 +58,9 @@ Public Class F_msgb
         Dim sp_msg() As String, num_bai As Integer, row As Integer, rst_char As String
         Dim len_num As Integer
         Dim leng_lim As Integer = 9, win_siz As Size, TB_size As Integer, box_siz As Integer = 300, heig_lim As Integer = 10000
-        Dim anz_n As Integer, anz_tb_siz As Integer, msg_okiku_x As Integer = 10
+        Dim anz_n As Integer, pos_x As Integer, msg_okiku_x As Integer = 10
         Dim pdl As Integer, pt_h As Integer, bh_minus As Integer = 50, monitor As Rectangle, l_ent_n As Integer
-        Dim height_limit As Integer
+        Dim pos_y As Integer
         Dim btn1_siz As Integer = 120
 
         ' Each comma becomes a line break, so a comma cannot be shown as text. Split always yields
@@ -153,23 +153,23 @@ Public Class F_msgb
         anz_n = CInt(pdl - (Me.Width / 2))
         If anz_n >= 0 Then
             If w1_size < pdl + (Me.Width / 2) Then
-                anz_tb_siz = pdl - Me.Width - msg_okiku_x
+                pos_x = pdl - Me.Width - msg_okiku_x
             Else
-                anz_tb_siz = anz_n
+                pos_x = anz_n
             End If
         Else
-            anz_tb_siz = pdl
+            pos_x = pdl
         End If                          '====高さ===========
         ' Bottom edge 50 px above the pointer, or top edge 50 px below it when the form would
         ' leave the top of the screen.
         anz_n = CInt(pt_h - Me.Height - bh_minus)
         If anz_n >= 0 Then
-            height_limit = anz_n
+            pos_y = anz_n
         Else
-            height_limit = pt_h + bh_minus
+            pos_y = pt_h + bh_minus
         End If
         '===============================================================FORM位置を指定=========
-        Me.DesktopLocation = New Point(anz_tb_siz, height_limit)
+        Me.DesktopLocation = New Point(pos_x, pos_y)
         '=============================================================フォームを最前面に表示=========
 
         TopMost = True

@@ -172,9 +172,9 @@ old_done:
         Dim no_kak As Object
 
         Dim i As Integer
-        Dim ata As String
-        Dim hata As String
-        Dim sarn As String
+        Dim list_kak As String
+        Dim file_kak As String
+        Dim fname As String
 
         On Error GoTo no_kak_
         no_kak = False
@@ -184,15 +184,15 @@ old_done:
             Return no_kak
         End If
 
-        For Each sarn In strFileName
+        For Each fname In strFileName
 
             i = 0
             Do While ftype_d(i, 0) <> ""
-                ata = "." & ftype_d(i, 0)
-                ata = ata.ToLower()
-                hata = System.IO.Path.GetExtension(sarn)
-                hata = hata.ToLower()
-                If ata = hata Then
+                list_kak = "." & ftype_d(i, 0)
+                list_kak = list_kak.ToLower()
+                file_kak = System.IO.Path.GetExtension(fname)
+                file_kak = file_kak.ToLower()
+                If list_kak = file_kak Then
                     '一致する拡張子があった
                     no_kak = True
                     GoTo sokushi_
@@ -203,7 +203,7 @@ old_done:
 
             M_msgb.Exact_mbs = Not (ini_file.geti("CB_MClickless") = "True")
             M_msgb.Eb_num = 2
-            M_msgb.Emsg_t = sarn & _
+            M_msgb.Emsg_t = fname & _
             vbCrLf & vbCrLf & _
                  "　　が、対応している拡張子リストにありません。" & _
                  vbCrLf & vbCrLf & _
@@ -234,7 +234,7 @@ no_kak_:
         '拡張子チェック
         Dim an_ok As Object
 
-        Dim sarn As String
+        Dim fname As String
 
         On Error GoTo no_kak_
         an_ok = False
@@ -244,15 +244,15 @@ no_kak_:
             Return an_ok
         End If
 
-        For Each sarn In strFileName
+        For Each fname In strFileName
 
-            If System.IO.Path.GetFileName(sarn).IndexOf("_an") = -1 Then
+            If System.IO.Path.GetFileName(fname).IndexOf("_an") = -1 Then
                 an_ok = True
             Else
 
                 M_msgb.Exact_mbs = Not (ini_file.geti("CB_MClickless") = "True")
                 M_msgb.Eb_num = 1
-                M_msgb.Emsg_t = sarn & vbCrLf & vbCrLf & _
+                M_msgb.Emsg_t = fname & vbCrLf & vbCrLf & _
                      "　　は、ファイル名に_anが含まれています。既に暗号化済みの為、" & vbCrLf & vbCrLf & _
                      "暗号化処理を中断します。"
                 M_msgb.Exact_msgbox()

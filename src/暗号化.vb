@@ -11,9 +11,9 @@ Module 暗号化
 
         On Error GoTo err_
 
-        Dim path As String = ""
-        Dim errcode As String = ""
-        Dim chack_f As Boolean
+        Dim moto_fname As String = ""
+        Dim moto_kaku As String = ""
+        Dim p_match As Boolean
 
         'テスト用プログラム 
         '暗号化
@@ -22,7 +22,7 @@ Module 暗号化
         EncryptFile_a("c:\Tmp\test.txt", "c:\tmp\Encrypted.txt", sSecretKey)
 
         '復号化
-        DecryptFile("c:\tmp\Encrypted.txt", "c:\tmp\Decrypted.txt", sSecretKey, True, chack_f, path, errcode, 0)
+        DecryptFile("c:\tmp\Encrypted.txt", "c:\tmp\Decrypted.txt", sSecretKey, True, p_match, moto_fname, moto_kaku, 0)
 
         Exit Sub
 err_:
